@@ -784,8 +784,8 @@ Partial Class Form1
         Me.StripGauge1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         MySettings1.BackColor = System.Drawing.SystemColors.Control
         MySettings1.BackSecondaryColor = System.Drawing.Color.Gray
-        MySettings1.BorderStyle = StripGauge.StripGauge.BorderType.LineOutside
-        MySettings1.BorderType = StripGauge.StripGauge.BorderType.LineOutside
+        MySettings1.BorderStyle = StripGauge.StripGauge.BorderType.Thin
+        MySettings1.BorderType = StripGauge.StripGauge.BorderType.Thin
         MySettings1.ForeColor = System.Drawing.SystemColors.ControlText
         MySettings1.PanelSize = New System.Drawing.Size(80, 80)
         MySettings1.PanelTop = 0
@@ -794,7 +794,7 @@ Partial Class Form1
         MySettings1.PointerEndCap = System.Drawing.Drawing2D.LineCap.Flat
         MySettings1.PointerPattern = System.Drawing.Drawing2D.HatchStyle.Horizontal
         MySettings1.PointerStart = 40
-        MySettings1.PointerStyle = StripGauge.StripGauge.PointerStyleType.LineAntiA
+        MySettings1.PointerStyle = StripGauge.StripGauge.PointerStyleType.Line
         MySettings1.PointerWidth = 2
         MySettings1.Range = 100.0!
         MySettings1.RangeOffset = 0.0!
@@ -802,7 +802,7 @@ Partial Class Form1
         MySettings1.RedZoneColor = System.Drawing.Color.Red
         MySettings1.RedZoneMarker = False
         MySettings1.SettingsKey = ""
-        MySettings1.Shading = StripGauge.StripGauge.ShadingType.Surrounding
+        MySettings1.Shading = StripGauge.StripGauge.ShadingType.CenterEdge
         MySettings1.SubTicks = 0
         MySettings1.SubTickSize = 50
         MySettings1.Text = "StripGauge1"
@@ -820,8 +820,8 @@ Partial Class Form1
         Me.StripGauge1.BorderStyle = My.MySettings.Default.BorderStyle
         MySettings2.BackColor = System.Drawing.SystemColors.Control
         MySettings2.BackSecondaryColor = System.Drawing.Color.Gray
-        MySettings2.BorderStyle = StripGauge.StripGauge.BorderType.LineOutside
-        MySettings2.BorderType = StripGauge.StripGauge.BorderType.LineOutside
+        MySettings2.BorderStyle = StripGauge.StripGauge.BorderType.Thin
+        MySettings2.BorderType = StripGauge.StripGauge.BorderType.Thin
         MySettings2.ForeColor = System.Drawing.SystemColors.ControlText
         MySettings2.PanelSize = New System.Drawing.Size(80, 80)
         MySettings2.PanelTop = 0
@@ -830,7 +830,7 @@ Partial Class Form1
         MySettings2.PointerEndCap = System.Drawing.Drawing2D.LineCap.Flat
         MySettings2.PointerPattern = System.Drawing.Drawing2D.HatchStyle.Horizontal
         MySettings2.PointerStart = 40
-        MySettings2.PointerStyle = StripGauge.StripGauge.PointerStyleType.LineAntiA
+        MySettings2.PointerStyle = StripGauge.StripGauge.PointerStyleType.Line
         MySettings2.PointerWidth = 2
         MySettings2.Range = 100.0!
         MySettings2.RangeOffset = 0.0!
@@ -838,7 +838,7 @@ Partial Class Form1
         MySettings2.RedZoneColor = System.Drawing.Color.Red
         MySettings2.RedZoneMarker = False
         MySettings2.SettingsKey = ""
-        MySettings2.Shading = StripGauge.StripGauge.ShadingType.Surrounding
+        MySettings2.Shading = StripGauge.StripGauge.ShadingType.CenterEdge
         MySettings2.SubTicks = 0
         MySettings2.SubTickSize = 50
         MySettings2.Text = "StripGauge1"
@@ -885,7 +885,7 @@ Partial Class Form1
         Me.StripGauge1.DataBindings.Add(New System.Windows.Forms.Binding("Shading", My.MySettings.Default, "Shading", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.StripGauge1.Font = MySettings1.TextFont
         Me.StripGauge1.ForeColor = MySettings1.ForeColor
-        Me.StripGauge1.GaugeStyle = StripGauge.StripGauge.StripGaugeStyle.Cartesian2D
+        Me.StripGauge1.GaugeStyle = StripGauge.StripGauge.StripGaugeStyle.Horizontal
         Me.StripGauge1.Location = New System.Drawing.Point(5, 7)
         Me.StripGauge1.Name = "StripGauge1"
         Me.StripGauge1.PanelSize = MySettings1.PanelSize
@@ -924,13 +924,13 @@ Partial Class Form1
         Me.StripGauge2.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.StripGauge2.BorderStyle = StripGauge.StripGauge.BorderType.LineOutside
-        Me.StripGauge2.GaugeStyle = StripGauge.StripGauge.StripGaugeStyle.ScaledTube
+        Me.StripGauge2.BorderStyle = StripGauge.StripGauge.BorderType.Thin
+        Me.StripGauge2.GaugeStyle = StripGauge.StripGauge.StripGaugeStyle.Vertical
         Me.StripGauge2.Location = New System.Drawing.Point(4, 113)
         Me.StripGauge2.Name = "StripGauge2"
         Me.StripGauge2.PointerBitmap = CType(resources.GetObject("StripGauge2.PointerBitmap"), System.Drawing.Bitmap)
         Me.StripGauge2.PointerPattern = System.Drawing.Drawing2D.HatchStyle.Horizontal
-        Me.StripGauge2.Shading = StripGauge.StripGauge.ShadingType.Surrounding
+        Me.StripGauge2.Shading = StripGauge.StripGauge.ShadingType.CenterEdge
         Me.StripGauge2.Size = New System.Drawing.Size(124, 374)
         Me.StripGauge2.TabIndex = 145
         Me.StripGauge2.Text = "StripGauge2"

@@ -126,7 +126,7 @@ Public Class Form1
         ' CallByName throws at run time.
         Dim prop As Object = CallByName(StripGauge1, e.PropertyName, CallType.Get)
         ' Values whose type name ends in GaugeStyle are not copied, so each gauge keeps its own
-        ' style (Cartesian2D for StripGauge1, ScaledTube for StripGauge2).
+        ' style (Horizontal for StripGauge1, Vertical for StripGauge2).
         If Not prop.GetType.ToString.EndsWith("GaugeStyle") Then
             CallByName(StripGauge2, e.PropertyName, CallType.Set, prop)
         End If
@@ -323,9 +323,9 @@ Public Class Form1
             Next
         End If
         ' A Custom end cap also needs PointerCustomEndCap, and the pointer style is switched to
-        ' LineAntiA whenever Custom is chosen.
+        ' Line whenever Custom is chosen.
         If StripGauge1.PointerEndCap = Drawing2D.LineCap.Custom Then
-            StripGauge1.PointerStyle = StripGauge.StripGauge.PointerStyleType.LineAntiA
+            StripGauge1.PointerStyle = StripGauge.StripGauge.PointerStyleType.Line
             Dim custcap As New Drawing2D.GraphicsPath
             ' The cap outline runs (0,0) to (0,5) to (2,-1) to (0,-1), in units of the pen width.
             custcap.AddLine(New Point(0, 0), New Point(0, 5))

@@ -121,6 +121,45 @@ Public Class StripGauge
     Dim BrFocus As Single
     Dim BrScale As Single
 
+    ''' <summary>
+    ''' Starts each field at the DefaultValue of its property and makes the pens and brushes that
+    ''' the setters change.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        myBorderStyle = BorderType.Thin
+        myValue = 10
+        myRange = 100
+        myRangeSign = 1
+        myPanelSize = New Size(80, 80)
+        myPanelHeight = 0.8
+        myPanelWidth = 0.8
+        myPanelTop = 0.1
+        myTickMarks = 10
+        myTickWidth = 2
+        myTickStart = 0.8
+        myTickEnd = 1
+        mySubTickSize = 0.5
+        myTickTextFont = New Font("Microsoft Sans Serif", 8.25)
+        myTickTextTop = 0.2
+        myTextTop = 1
+        myTextValue = True
+        myPointerStart = 0.4
+        myPointerEnd = 0.7
+        myPointerWidth = 2
+        BrFocus = 0.25
+        BrScale = 1
+        myPointerColor = Color.Orange
+        myPointerColor2 = Color.FromArgb(myPointerColor.A, (myPointerColor.R + 128) Mod 256, (myPointerColor.G + 128) Mod 256, (myPointerColor.B + 128) Mod 256)
+        myTickKColor = Color.Yellow
+        myRedZoneColor = Color.Red
+        myBackSecondaryColor = Color.Gray
+        PointerPen = New Pen(myPointerColor, myPointerWidth)
+        HubBrush = New SolidBrush(myRedZoneColor)
+        FillBrush = New SolidBrush(myPointerColor)
+        PatternBrush = New Drawing2D.HatchBrush(myPointerpattern, myPointerColor, myPointerColor2)
+    End Sub
+
 
 #End Region
 

@@ -440,4 +440,14 @@ Namespace My
             End Set
         End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.StripGaugeTest.My.MySettings
+            Get
+                Return Global.StripGaugeTest.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
