@@ -44,4 +44,24 @@ Public Class Form1Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub P12_ClosingSavesTheSettingsThatTheNextStartReads()
+        Dim settings = StripGaugeTest.My.MySettings.Default
+        Using f = Open()
+            settings.BorderStyle = Gauge.BorderType.Thick
+            settings.Shading = Gauge.ShadingType.CenterRoll
+            f.Close()
+        End Using
+        settings.BorderStyle = Gauge.BorderType.None
+        settings.Reload()
+        Try
+            Assert.Equal(Gauge.BorderType.Thick, settings.BorderStyle)
+            Using f = Open()
+                Assert.Equal(Gauge.BorderType.Thick, f.StripGauge1.BorderStyle)
+                Assert.Equal("CenterRoll", List(f, "lbxShading").Text)
+            End Using
+        Finally
+            settings.Reset()
+        End Try
+    End Sub
 End Class
