@@ -603,7 +603,7 @@ Public Class StripGauge
                     Case 8 : BrFocus = 0.88
                     Case 9 : BrFocus = 1
                 End Select
-                BrScale = Math.Round(1 - myPointerWidth \ 10 / 10, 1)
+                BrScale = Math.Round(1 - (myPointerWidth \ 10) / 10, 1)
                 RaiseEvent ControlPropertyChanged(Me, New PropertyChangedEventArgs("PointerWidth"))
                 Me.Invalidate()
             End If
