@@ -242,9 +242,9 @@ Public Class StripGaugeTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub L4_EveryPropertyRaisesControlPropertyChangedOnARealChange()
-        Dim changes As New Dictionary(Of String, Object) From {
+    ''' <summary>A new value for each property that raises ControlPropertyChanged.</summary>
+    Friend Shared Function NewValues() As Dictionary(Of String, Object)
+        Return New Dictionary(Of String, Object) From {
             {"GaugeStyle", Gauge.StripGaugeStyle.Vertical}, {"RedZone", 5.0F}, {"RedZoneMarker", True},
             {"Range", 50.0F}, {"RangeOffset", 5.0F}, {"PanelSize", New Size(50, 60)}, {"PanelTop", 20},
             {"Shading", Gauge.ShadingType.CenterRoll}, {"BorderStyle", Gauge.BorderType.Thick}, {"TickMarks", 5},
@@ -256,6 +256,11 @@ Public Class StripGaugeTests
             {"PointerPattern", Drawing2D.HatchStyle.Cross}, {"PointerColor", Color.Blue}, {"BackColor", Color.Black},
             {"ForeColor", Color.Green}, {"PointerBitmap", New Bitmap(2, 2)}, {"TickColor", Color.Blue},
             {"RedZoneColor", Color.Pink}, {"BackSecondaryColor", Color.Pink}}
+    End Function
+
+    <Fact>
+    Public Sub L4_EveryPropertyRaisesControlPropertyChangedOnARealChange()
+        Dim changes = NewValues()
         Using g = Make(200, 100)
             Dim seen As New List(Of String)
             AddHandler g.ControlPropertyChanged, Sub(s, e) seen.Add(e.PropertyName)
