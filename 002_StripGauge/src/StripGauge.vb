@@ -122,11 +122,15 @@ Public Class StripGauge
     Dim BrScale As Single
 
     ''' <summary>
-    ''' Starts each field at the DefaultValue of its property and makes the pens and brushes that
-    ''' the setters change.
+    ''' Starts each property at its DefaultValue, with the pen and brushes that the setters
+    ''' change.
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        PointerPen = New Pen(Color.Empty)
+        HubBrush = New SolidBrush(Color.Empty)
+        FillBrush = New SolidBrush(Color.Empty)
+        PatternBrush = New Drawing2D.HatchBrush(myPointerpattern, Color.Empty)
         myBorderStyle = BorderType.Thin
         myValue = 10
         myRange = 100
@@ -146,18 +150,12 @@ Public Class StripGauge
         myTextValue = True
         myPointerStart = 0.4
         myPointerEnd = 0.7
-        myPointerWidth = 2
-        BrFocus = 0.25
-        BrScale = 1
-        myPointerColor = Color.Orange
-        myPointerColor2 = Color.FromArgb(myPointerColor.A, (myPointerColor.R + 128) Mod 256, (myPointerColor.G + 128) Mod 256, (myPointerColor.B + 128) Mod 256)
         myTickKColor = Color.Yellow
-        myRedZoneColor = Color.Red
         myBackSecondaryColor = Color.Gray
-        PointerPen = New Pen(myPointerColor, myPointerWidth)
-        HubBrush = New SolidBrush(myRedZoneColor)
-        FillBrush = New SolidBrush(myPointerColor)
-        PatternBrush = New Drawing2D.HatchBrush(myPointerpattern, myPointerColor, myPointerColor2)
+        ' These setters also set the pen, the brushes, the second colour and the bell.
+        PointerWidth = 2
+        PointerColor = Color.Orange
+        RedZoneColor = Color.Red
     End Sub
 
 
