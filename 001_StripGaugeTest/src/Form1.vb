@@ -116,6 +116,9 @@ Public Class Form1
         ' Only the bindings on My.MySettings.Default (BorderStyle, PointerPattern, PointerStyle,
         ' Shading) are written by this call. The other StripGauge1 bindings use a separate
         ' settings instance created in InitializeComponent.
+        For Each gaugeBinding As Binding In StripGauge1.DataBindings
+            gaugeBinding.WriteValue()
+        Next
         My.Settings.Save()
 
     End Sub

@@ -276,21 +276,32 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub P12_ClosingSavesTheSettingsThatTheNextStartReads()
+    Public Sub P12_PicksInTheListsAreSavedOnClosingAndReadAtTheNextStart()
         Dim settings = StripGaugeTest.My.MySettings.Default
-        Using f = Open()
-            settings.BorderStyle = Gauge.BorderType.Thick
-            settings.Shading = Gauge.ShadingType.CenterRoll
-            f.Close()
-        End Using
-        settings.BorderStyle = Gauge.BorderType.None
-        settings.Reload()
+        Dim picks = {"lbxBorderStyle Thick", "lbxShading CenterRoll", "lbxPointerStyle Band", "lbxPatternStyle DiagonalCross"}
+        Dim check = Sub()
+                        settings.Reload()
+                        Assert.Equal(Gauge.BorderType.Thick, settings.BorderStyle)
+                        Assert.Equal(Gauge.ShadingType.CenterRoll, settings.Shading)
+                        Assert.Equal(Gauge.PointerStyleType.Band, settings.PointerStyle)
+                        Assert.Equal(Drawing2D.HatchStyle.DiagonalCross, settings.PointerPattern)
+                    End Sub
         Try
-            Assert.Equal(Gauge.BorderType.Thick, settings.BorderStyle)
+            Using f = Open()
+                For Each pick In picks
+                    List(f, pick.Split(" "c)(0)).SelectedItem = pick.Split(" "c)(1)
+                Next
+                f.Close()
+            End Using
+            check()
             Using f = Open()
                 Assert.Equal(Gauge.BorderType.Thick, f.StripGauge1.BorderStyle)
-                Assert.Equal("CenterRoll", List(f, "lbxShading").Text)
+                For Each pick In picks
+                    Assert.Equal(pick.Split(" "c)(1), List(f, pick.Split(" "c)(0)).Text)
+                Next
+                f.Close()
             End Using
+            check()
         Finally
             settings.Reset()
         End Try
