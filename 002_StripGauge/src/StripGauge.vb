@@ -639,6 +639,7 @@ Public Class StripGauge
 
     ''' <summary>
     ''' A clone is stored and handed to the pen, so later changes to the caller's cap do not show.
+    ''' Nothing drops the custom cap, and the pen goes back to PointerEndCap.
     ''' </summary>
     <Browsable(True), Description("Indicator pointer custom shape."), Category("Appearance"), DefaultValue(GetType(Drawing2D.CustomLineCap), Nothing)> _
     Public Property PointerCustomEndCap() As Drawing2D.CustomLineCap
@@ -646,9 +647,14 @@ Public Class StripGauge
             Return myPointerCustomEndCap
         End Get
         Set(ByVal newvalue As Drawing2D.CustomLineCap)
-            If myPointerCustomEndCap Is Nothing OrElse Not myPointerCustomEndCap.Equals(newvalue) Then
-                myPointerCustomEndCap = newvalue.Clone()
-                PointerPen.CustomEndCap = myPointerCustomEndCap
+            If Not Object.Equals(myPointerCustomEndCap, newvalue) Then
+                If newvalue Is Nothing Then
+                    myPointerCustomEndCap = Nothing
+                    PointerPen.SetLineCap(Drawing2D.LineCap.Flat, myPointerEndCap, Drawing2D.DashCap.Flat)
+                Else
+                    myPointerCustomEndCap = newvalue.Clone()
+                    PointerPen.CustomEndCap = myPointerCustomEndCap
+                End If
                 RaiseEvent ControlPropertyChanged(Me, New PropertyChangedEventArgs("PointerCustomEndCap"))
                 Me.Invalidate()
             End If

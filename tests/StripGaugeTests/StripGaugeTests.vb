@@ -340,9 +340,12 @@ Public Class StripGaugeTests
             Assert.Equal(0, picture.GetPixel(0, 0).A)
             Assert.Equal(255, picture.GetPixel(1, 0).A)
             Dim cap As New Drawing2D.CustomLineCap(Nothing, New Drawing2D.GraphicsPath({New Point(0, 0), New Point(2, -1), New Point(-2, -1)}, {0, 1, 1}))
+            g.PointerCustomEndCap = Nothing
             g.PointerEndCap = Drawing2D.LineCap.Custom
             g.PointerCustomEndCap = cap
             Assert.NotSame(cap, g.PointerCustomEndCap)
+            g.PointerCustomEndCap = Nothing
+            Assert.Null(g.PointerCustomEndCap)
             cap.Dispose()
             Draw(g).Dispose()
         End Using
