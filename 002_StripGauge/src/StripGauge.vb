@@ -828,6 +828,7 @@ Public Class StripGauge
 
         ' The buffer is rebuilt from scratch on every call and holds only the fixed face. That is
         ' why pointer-only properties and Value call Invalidate instead of Refresh.
+        If Not Buffer Is Nothing Then Buffer.Dispose()
         Buffer = New Bitmap(Width, Height, Imaging.PixelFormat.Format32bppArgb)
 
         gauge = Graphics.FromImage(Buffer)
@@ -1157,6 +1158,7 @@ Public Class StripGauge
         ElseIf myBorderStyle = BorderType.Thick Then
             gauge.DrawRectangle(New Pen(myBackSecondaryColor, 3), New Rectangle(1, 1, Width - 3, Height - 3))
         End If
+        gauge.Dispose()
 
         ' MyBase.Refresh paints at once, so the new buffer is on screen before this method
         ' returns.
@@ -1449,6 +1451,9 @@ Public Class StripGauge
             gauge.DrawString(outText, Me.Font, ttext, TextLoc)
 
         End If
+        pointer.Dispose()
+        tpen.Dispose()
+        ttext.Dispose()
 
     End Sub
 
