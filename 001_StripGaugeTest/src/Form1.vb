@@ -68,7 +68,7 @@ Public Class Form1
                 lbxPatternStyle.SelectedIndex = i
             End If
         Next
-        If lbxPointerStyle.SelectedIndex = -1 Then lbxPointerStyle.SelectedIndex = 0
+        If lbxPatternStyle.SelectedIndex = -1 Then lbxPatternStyle.SelectedIndex = 0
         ' Load Pointer End Cap
         For Each optype As Integer In [Enum].GetValues(GetType(Drawing2D.LineCap))
             Dim ptrlinecap As Drawing2D.LineCap = optype
