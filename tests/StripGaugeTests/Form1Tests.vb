@@ -168,9 +168,13 @@ Public Class Form1Tests
             Using bmp As New Bitmap(7, 5)
                 bmp.Save(picture, Imaging.ImageFormat.Png)
             End Using
+            ' Goes first to the folder where the dialog opens on a new machine: it opens on the folder
+            ' it last showed, and where that is gone, on a Desktop that need not exist.
             Dim openFile = Sub(dialog As Form)
-                               AllControls(dialog).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = picture
-                               Press(dialog, "Open")
+                               For Each entry In {Environment.CurrentDirectory, picture}
+                                   AllControls(dialog).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = entry
+                                   Press(dialog, "Open")
+                               Next
                            End Sub
             Answer(f.cmdPointerImage, openFile)
             Assert.Equal(New Size(7, 5), f.StripGauge1.PointerBitmap.Size)
