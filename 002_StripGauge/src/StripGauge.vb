@@ -737,7 +737,7 @@ Public Class StripGauge
         End Get
         Set(ByVal newvalue As Bitmap)
             myPointerBitMap = newvalue
-            If Not myPointerBitMap Is Nothing Then myPointerBitMap.MakeTransparent(Color.FromArgb(255, 0, 255))
+            If Not myPointerBitMap Is Nothing Then myPointerBitMap.MakeTransparent(Color.Magenta)
             RaiseEvent ControlPropertyChanged(Me, New PropertyChangedEventArgs("PointerBitmap"))
             Me.Invalidate()
         End Set
@@ -806,7 +806,6 @@ Public Class StripGauge
         Dim gauge As Graphics
         Dim niector As Pen
         Dim zonePen As Pen
-        Dim tpen As Pen
         Dim ttext As Brush
         Dim itext As StringFormat
         Dim outText As String
@@ -815,8 +814,6 @@ Public Class StripGauge
 
         MarkSize = myRange / myTickMarks
         zonePen = New Pen(myRedZoneColor, myTickWidth)
-
-        tpen = New Pen(Me.ForeColor)
 
         niector = New Pen(myTickKColor, myTickWidth)
         ttext = New SolidBrush(Me.ForeColor)
@@ -881,15 +878,14 @@ Public Class StripGauge
 
                 ' The rectangle path made for the region also serves as the gradient path, so
                 ' BackColor sits at the centre of the control.
-                Dim myPath As System.Drawing.Drawing2D.GraphicsPath = CircleShape
-                Dim totalscale, scale1, scale2, yh, yw As Single
+                Dim scale1, scale2, yh As Single
                 ' The shaded edge band is a twentieth of Height plus Width. Example: a 200 x 100
                 ' control gives yh = 15 and scale2 = 0.075. HorizontalEdge then keeps the centre
                 ' colour across 92.5% of the width and shades 7.5 pixels at each side.
                 yh = (Height + Width) / 20
                 scale1 = yh / Height
                 scale2 = yh / Width
-                Dim myBrush As New System.Drawing.Drawing2D.PathGradientBrush(myPath)
+                Dim myBrush As New System.Drawing.Drawing2D.PathGradientBrush(CircleShape)
                 myBrush.CenterColor = BackColor
                 myBrush.SurroundColors = New Color() {myBackSecondaryColor}
                 myBrush.SetSigmaBellShape(1)
@@ -1022,7 +1018,7 @@ Public Class StripGauge
                     ' Assigning to an Integer rounds to the nearest whole number, with halves
                     ' going to even. Fractional mark sizes therefore give repeated labels.
                     ' Example: Range 5 with 10 marks is labelled 0, 0, 1, 2, 2, 2, 3, 4, 4, 4, 5.
-                    TickNumericalValue = CSng(MarkSize * i + (myRangeOffset * myRangeSign))
+                    TickNumericalValue = MarkSize * i + (myRangeOffset * myRangeSign)
                     If myRangeSign < 0 Then
                         TickNumericalValue = myRange - TickNumericalValue
                     End If
@@ -1046,7 +1042,7 @@ Public Class StripGauge
 
         Else
 
-            Dim VPanelMargin, RoofMargin, VPanelUsable, HPanelUsable, PanelVStart, PanelVEnd, VPanelMarkSize, TextX As Single
+            Dim VPanelMargin, RoofMargin, VPanelUsable, HPanelUsable, PanelVStart, PanelVEnd, VPanelMarkSize As Single
 
             ' In vertical style the axes swap roles. PanelTop and the panel height act across
             ' Width, and the panel width acts along Height.
@@ -1129,7 +1125,7 @@ Public Class StripGauge
                     ' The offset is subtracted and the result mirrored for a positive range. The
                     ' top tick then reads Range plus offset, as the right-hand tick does in
                     ' horizontal style.
-                    TickNumericalValue = CSng(MarkSize * i - myRangeOffset * myRangeSign)
+                    TickNumericalValue = MarkSize * i - myRangeOffset * myRangeSign
                     If myRangeSign > 0 Then
                         TickNumericalValue = myRange - TickNumericalValue
                     End If
@@ -1176,15 +1172,11 @@ Public Class StripGauge
         gauge = e.Graphics
         Dim PointerStartPosition, PointerEndPosition, PointerPosition As Single
 
-        Dim pointer As Pen
-        Dim itext As StringFormat
         Dim outText As String
         Dim TextSize As SizeF
         Dim ttext As Brush
         Dim TextLoc As PointF
 
-        pointer = New Pen(myTickKColor, myTickWidth)
-        Dim tpen As New Pen(Me.ForeColor)
         ttext = New SolidBrush(Me.ForeColor)
 
         ' Until Refresh has built a buffer, OnPaint draws nothing at all, not even the pointer or
@@ -1258,7 +1250,6 @@ Public Class StripGauge
                     Dim destRect As Rectangle = New Rectangle(PointerPosition - myPointerWidth / 2, PointerStartPosition, myPointerWidth, PointerEndPosition - PointerStartPosition)
                     gauge.DrawImage(myPointerBitMap, destRect)
                 Else
-                    Dim destRect As Rectangle = New Rectangle(PointerStartPosition, PointerPosition - myPointerWidth / 2, PointerEndPosition - PointerStartPosition, myPointerWidth)
                     ' Three destination points (upper-left, upper-right, lower-left) turn the
                     ' bitmap a quarter turn. An image made for the horizontal style then runs from
                     ' PointerStartPosition to PointerEndPosition and is PointerWidth thick.
@@ -1328,12 +1319,11 @@ Public Class StripGauge
                     FirstColor = myPointerColor
                     SecondColor = myPointerColor2
                 End If
-                Dim pp, dd As RectangleF
+                Dim pp As RectangleF
                 pp = MainGrp.GetBounds()
-                dd = New RectangleF(0, 0, 0, 0)
                 ' A LinearGradientBrush cannot be built over a zero-size rectangle, so the fill is
                 ' skipped when the bounds are all zero.
-                If Not pp.Equals(dd) Then
+                If Not pp.Equals(RectangleF.Empty) Then
                     Dim bbb As New Drawing2D.LinearGradientBrush(MainGrp.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Horizontal)
                     ' BrFocus and BrScale come from PointerWidth. The bell is mirrored here
                     ' through 1 - BrFocus, but the vertical-style branch uses BrFocus as it is.
@@ -1353,10 +1343,9 @@ Public Class StripGauge
                     FirstColor = myPointerColor2
                     SecondColor = myPointerColor
                 End If
-                Dim pp, dd As RectangleF
+                Dim pp As RectangleF
                 pp = MainGrp.GetBounds()
-                dd = New RectangleF(0, 0, 0, 0)
-                If Not pp.Equals(dd) Then
+                If Not pp.Equals(RectangleF.Empty) Then
                     Dim bbb As New Drawing2D.LinearGradientBrush(MainGrp.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Vertical)
                     bbb.SetSigmaBellShape(BrFocus, BrScale)
                     gauge.FillPath(bbb, MainGrp)
@@ -1382,10 +1371,9 @@ Public Class StripGauge
                 Else
                     MainGrp.AddRectangle(New Rectangle(PointerPosition, PointerStartPosition, HPanelRestMargin + myPanelWidth * Width - PointerPosition, PointerEndPosition - PointerStartPosition))
                 End If
-                Dim pp, dd As RectangleF
+                Dim pp As RectangleF
                 pp = MainGrp.GetBounds()
-                dd = New RectangleF(0, 0, 0, 0)
-                If Not pp.Equals(dd) Then
+                If Not pp.Equals(RectangleF.Empty) Then
                     Dim bbb As New Drawing2D.LinearGradientBrush(MainGrp.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Vertical)
                     bbb.SetSigmaBellShape(1 - BrFocus, BrScale)
                     gauge.FillPath(bbb, MainGrp)
@@ -1402,10 +1390,9 @@ Public Class StripGauge
                 Else
                     MainGrp.AddRectangle(New Rectangle(PointerStartPosition, PointerPosition, PointerEndPosition - PointerStartPosition, VPanelRestMargin + myPanelWidth * Height - PointerPosition))
                 End If
-                Dim pp, dd As RectangleF
+                Dim pp As RectangleF
                 pp = MainGrp.GetBounds()
-                dd = New RectangleF(0, 0, 0, 0)
-                If Not pp.Equals(dd) Then
+                If Not pp.Equals(RectangleF.Empty) Then
                     Dim bbb As New Drawing2D.LinearGradientBrush(MainGrp.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Horizontal)
                     bbb.SetSigmaBellShape(1 - BrFocus, BrScale)
                     gauge.FillPath(bbb, MainGrp)
@@ -1451,8 +1438,6 @@ Public Class StripGauge
             gauge.DrawString(outText, Me.Font, ttext, TextLoc)
 
         End If
-        pointer.Dispose()
-        tpen.Dispose()
         ttext.Dispose()
 
     End Sub
