@@ -94,7 +94,7 @@ Public Class StripGauge
 
     Dim myPointerColor As Color
     Dim myPointerColor2 As Color
-    Dim myTickKColor As Color
+    Dim myTickColor As Color
     Dim myRedZoneColor As Color
     Dim myBackSecondaryColor As Color
     ''' <summary>
@@ -150,7 +150,7 @@ Public Class StripGauge
         myTextValue = True
         myPointerStart = 0.4
         myPointerEnd = 0.7
-        myTickKColor = Color.Yellow
+        myTickColor = Color.Yellow
         myBackSecondaryColor = Color.Gray
         ' These setters also set the pen, the brushes, the second colour and the bell.
         PointerWidth = 2
@@ -746,11 +746,11 @@ Public Class StripGauge
     <Browsable(True), Description("Color of the ticks."), Category("Appearance"), DefaultValue(GetType(Color), "Yellow")> _
     Public Property TickColor() As Color
         Get
-            Return myTickKColor
+            Return myTickColor
         End Get
         Set(ByVal newvalue As Color)
-            If Not myTickKColor = newvalue Then
-                myTickKColor = newvalue
+            If Not myTickColor = newvalue Then
+                myTickColor = newvalue
                 RaiseEvent ControlPropertyChanged(Me, New PropertyChangedEventArgs("TickColor"))
                 Me.Refresh()
             End If
@@ -804,10 +804,10 @@ Public Class StripGauge
     Public Overrides Sub Refresh()
 
         Dim gauge As Graphics
-        Dim niector As Pen
+        Dim tickPen As Pen
         Dim zonePen As Pen
-        Dim ttext As Brush
-        Dim itext As StringFormat
+        Dim TextBrush As Brush
+        Dim LabelFormat As StringFormat
         Dim outText As String
         Dim TextSize As SizeF
         Dim MarkSize As Single
@@ -815,9 +815,9 @@ Public Class StripGauge
         MarkSize = myRange / myTickMarks
         zonePen = New Pen(myRedZoneColor, myTickWidth)
 
-        niector = New Pen(myTickKColor, myTickWidth)
-        ttext = New SolidBrush(Me.ForeColor)
-        Dim TextBrush As New SolidBrush(myRedZoneColor)
+        tickPen = New Pen(myTickColor, myTickWidth)
+        TextBrush = New SolidBrush(Me.ForeColor)
+        Dim ZoneTextBrush As New SolidBrush(myRedZoneColor)
 
         ' On a zero-size control the previous buffer is kept and nothing is repainted.
         If Height <= 0 OrElse Width <= 0 Then _
@@ -832,24 +832,24 @@ Public Class StripGauge
         gauge.PixelOffsetMode = Drawing2D.PixelOffsetMode.Half
         gauge.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 
-        Dim CircleShape As System.Drawing.Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
+        Dim RegionPath As System.Drawing.Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
 
-        CircleShape.AddRectangle(New Rectangle(0, 0, Me.Width, Me.Height))
+        RegionPath.AddRectangle(New Rectangle(0, 0, Me.Width, Me.Height))
 
         ' The region covers the whole client rectangle and is set again on every refresh.
-        Me.Region = New Region(CircleShape)
+        Me.Region = New Region(RegionPath)
 
         Dim r As Rectangle = New Rectangle(0, 0, Width, Height)
-        Dim ls, ls2 As System.Drawing.Drawing2D.LinearGradientMode
+        Dim AlongScaleMode, AcrossScaleMode As System.Drawing.Drawing2D.LinearGradientMode
 
         ' Gradient directions swap in vertical style, so the Horizontal and Vertical shading names
         ' stay relative to the scale axis, not to the screen.
-        ls = Drawing2D.LinearGradientMode.Horizontal
-        ls2 = Drawing2D.LinearGradientMode.Vertical
+        AlongScaleMode = Drawing2D.LinearGradientMode.Horizontal
+        AcrossScaleMode = Drawing2D.LinearGradientMode.Vertical
 
         If myStyle = StripGaugeStyle.Vertical Then
-            ls = Drawing2D.LinearGradientMode.Vertical
-            ls2 = Drawing2D.LinearGradientMode.Horizontal
+            AlongScaleMode = Drawing2D.LinearGradientMode.Vertical
+            AcrossScaleMode = Drawing2D.LinearGradientMode.Horizontal
         End If
 
         Select Case myShading
@@ -857,21 +857,21 @@ Public Class StripGauge
             Case ShadingType.None
 
             Case ShadingType.HorizontalRight
-                Dim myBrush As New System.Drawing.Drawing2D.LinearGradientBrush(r, BackColor, myBackSecondaryColor, ls)
+                Dim myBrush As New System.Drawing.Drawing2D.LinearGradientBrush(r, BackColor, myBackSecondaryColor, AlongScaleMode)
                 ' A triangular focus of 1 puts the secondary colour at the far end of the gradient
                 ' direction. A focus of 0 puts it at the near end.
                 myBrush.SetBlendTriangularShape(1)
                 gauge.FillRectangle(myBrush, r)
             Case ShadingType.HorizontalLeft
-                Dim myBrush As New System.Drawing.Drawing2D.LinearGradientBrush(r, BackColor, myBackSecondaryColor, ls)
+                Dim myBrush As New System.Drawing.Drawing2D.LinearGradientBrush(r, BackColor, myBackSecondaryColor, AlongScaleMode)
                 myBrush.SetBlendTriangularShape(0)
                 gauge.FillRectangle(myBrush, r)
             Case ShadingType.VerticalLower
-                Dim myBrush As New System.Drawing.Drawing2D.LinearGradientBrush(r, BackColor, myBackSecondaryColor, ls2)
+                Dim myBrush As New System.Drawing.Drawing2D.LinearGradientBrush(r, BackColor, myBackSecondaryColor, AcrossScaleMode)
                 myBrush.SetBlendTriangularShape(1)
                 gauge.FillRectangle(myBrush, r)
             Case ShadingType.VerticalUpper
-                Dim myBrush As New System.Drawing.Drawing2D.LinearGradientBrush(r, BackColor, myBackSecondaryColor, ls2)
+                Dim myBrush As New System.Drawing.Drawing2D.LinearGradientBrush(r, BackColor, myBackSecondaryColor, AcrossScaleMode)
                 myBrush.SetBlendTriangularShape(0)
                 gauge.FillRectangle(myBrush, r)
             Case Else
@@ -885,7 +885,7 @@ Public Class StripGauge
                 yh = (Height + Width) / 20
                 scale1 = yh / Height
                 scale2 = yh / Width
-                Dim myBrush As New System.Drawing.Drawing2D.PathGradientBrush(CircleShape)
+                Dim myBrush As New System.Drawing.Drawing2D.PathGradientBrush(RegionPath)
                 myBrush.CenterColor = BackColor
                 myBrush.SurroundColors = New Color() {myBackSecondaryColor}
                 myBrush.SetSigmaBellShape(1)
@@ -941,8 +941,8 @@ Public Class StripGauge
 
             Dim i As Integer
             For i = 0 To myTickMarks
-                Dim CurrentTickPostion As Single
-                CurrentTickPostion = HPanelMarkSize * i
+                Dim CurrentTickPosition As Single
+                CurrentTickPosition = HPanelMarkSize * i
                 Dim CurrentTicks As Boolean
 
                 ' True means the tick is drawn in the normal tick colour. A RedZone of 0 disables
@@ -958,9 +958,9 @@ Public Class StripGauge
 
                 If myTickWidth > 0 Then
                     If CurrentTicks Then
-                        gauge.DrawLine(niector, CurrentTickPostion + HPanelRestMargin, PanelHStart, CurrentTickPostion + HPanelRestMargin, PanelHEnd)
+                        gauge.DrawLine(tickPen, CurrentTickPosition + HPanelRestMargin, PanelHStart, CurrentTickPosition + HPanelRestMargin, PanelHEnd)
                     Else
-                        gauge.DrawLine(zonePen, CurrentTickPostion + HPanelRestMargin, PanelHStart, CurrentTickPostion + HPanelRestMargin, PanelHEnd)
+                        gauge.DrawLine(zonePen, CurrentTickPosition + HPanelRestMargin, PanelHStart, CurrentTickPosition + HPanelRestMargin, PanelHEnd)
                     End If
                 End If
 
@@ -968,39 +968,39 @@ Public Class StripGauge
                 ' - 1.
                 If mySubticks > 0 And i < TickMarks Then
 
-                    Dim subticpositions, SubticStart, SubticSize, SubDivisions, SubTicOffset As Single
-                    Dim SubTicsingle As Integer
+                    Dim SubticStart, SubticSpacing, SubticEnd, SubticLongEnd, SubTicOffset As Single
+                    Dim SubTicIndex As Integer
                     Dim Drawtic As Boolean
 
-                    subticpositions = PanelHStart
+                    SubticStart = PanelHStart
                     If mySubTickSize = 0 Then
-                        SubticSize = PanelHStart - (PanelHStart - PanelHEnd) * 0.5
-                        SubDivisions = PanelHStart - (PanelHStart - PanelHEnd) * 0.75
+                        SubticEnd = PanelHStart - (PanelHStart - PanelHEnd) * 0.5
+                        SubticLongEnd = PanelHStart - (PanelHStart - PanelHEnd) * 0.75
                     Else
-                        SubticSize = PanelHStart - (PanelHStart - PanelHEnd) * mySubTickSize
+                        SubticEnd = PanelHStart - (PanelHStart - PanelHEnd) * mySubTickSize
                     End If
-                    SubticStart = HPanelMarkSize / mySubticks
+                    SubticSpacing = HPanelMarkSize / mySubticks
 
 
                     ' Draws SubTicks - 1 lines, dividing each major interval into SubTicks parts.
                     ' SubTicks 1 draws none.
-                    For SubTicsingle = 1 To mySubticks - 1
-                        SubTicOffset = CurrentTickPostion + (SubticStart * SubTicsingle)
+                    For SubTicIndex = 1 To mySubticks - 1
+                        SubTicOffset = CurrentTickPosition + (SubticSpacing * SubTicIndex)
 
-                        Drawtic = (((MarkSize * i) + (SubTicsingle * (MarkSize / mySubticks))) < (myRedZone - myRangeOffset)) OrElse (myRedZone = 0)
+                        Drawtic = (((MarkSize * i) + (SubTicIndex * (MarkSize / mySubticks))) < (myRedZone - myRangeOffset)) OrElse (myRedZone = 0)
                         If myRangeSign < 0 Then
-                            Drawtic = ((myRange - ((MarkSize * i) + (SubTicsingle * (MarkSize / mySubticks)))) > (myRedZone - myRangeOffset)) OrElse (myRedZone = 0)
+                            Drawtic = ((myRange - ((MarkSize * i) + (SubTicIndex * (MarkSize / mySubticks)))) > (myRedZone - myRangeOffset)) OrElse (myRedZone = 0)
                         End If
-                        Dim SubTicPen As New Pen(niector.Color, 1)
+                        Dim SubTicPen As New Pen(tickPen.Color, 1)
                         If Not Drawtic Then SubTicPen.Color = zonePen.Color
                         ' With SubTickSize 0 the middle sub-tick is drawn to 75% of the tick span
                         ' and the others to 50%. Only an even SubTicks count has a middle one.
                         ' Example: SubTicks 4 draws three sub-ticks, and the second is the long
                         ' one.
-                        If mySubTickSize = 0 AndAlso SubTicsingle = SubTicks / 2 Then
-                            gauge.DrawLine(SubTicPen, SubTicOffset + HPanelRestMargin, subticpositions, SubTicOffset + HPanelRestMargin, SubDivisions)
+                        If mySubTickSize = 0 AndAlso SubTicIndex = SubTicks / 2 Then
+                            gauge.DrawLine(SubTicPen, SubTicOffset + HPanelRestMargin, SubticStart, SubTicOffset + HPanelRestMargin, SubticLongEnd)
                         Else
-                            gauge.DrawLine(SubTicPen, SubTicOffset + HPanelRestMargin, subticpositions, SubTicOffset + HPanelRestMargin, SubticSize)
+                            gauge.DrawLine(SubTicPen, SubTicOffset + HPanelRestMargin, SubticStart, SubTicOffset + HPanelRestMargin, SubticEnd)
                         End If
                         SubTicPen.Dispose()
                     Next
@@ -1026,14 +1026,14 @@ Public Class StripGauge
                     TextSize = gauge.MeasureString(outText, myTickTextFont)
                     TextHeight = TextSize.Height
                     TickNumericalPosition = VPanelRestMargin + VPanelUsable * myTickTextTop
-                    textpoint = New PointF(CurrentTickPostion + HPanelRestMargin, TickNumericalPosition)
-                    itext = New StringFormat()
-                    itext.Alignment = StringAlignment.Center
-                    itext.LineAlignment = StringAlignment.Near
+                    textpoint = New PointF(CurrentTickPosition + HPanelRestMargin, TickNumericalPosition)
+                    LabelFormat = New StringFormat()
+                    LabelFormat.Alignment = StringAlignment.Center
+                    LabelFormat.LineAlignment = StringAlignment.Near
                     If CurrentTicks Then
-                        gauge.DrawString(outText, myTickTextFont, ttext, textpoint, itext)
+                        gauge.DrawString(outText, myTickTextFont, TextBrush, textpoint, LabelFormat)
                     Else
-                        gauge.DrawString(outText, myTickTextFont, TextBrush, textpoint, itext)
+                        gauge.DrawString(outText, myTickTextFont, ZoneTextBrush, textpoint, LabelFormat)
                     End If
 
                 End If
@@ -1061,9 +1061,9 @@ Public Class StripGauge
 
             For i = 0 To myTickMarks
 
-                Dim CurrentTickPostionV As Single
+                Dim CurrentTickPositionV As Single
 
-                CurrentTickPostionV = VPanelMarkSize * i
+                CurrentTickPositionV = VPanelMarkSize * i
                 Dim CurrentTicks As Boolean
 
                 ' In the vertical loop the meaning of CurrentTicks is inverted from the horizontal
@@ -1077,40 +1077,40 @@ Public Class StripGauge
 
                 If myTickWidth > 0 Then
                     If CurrentTicks Then
-                        gauge.DrawLine(zonePen, PanelVStart, CurrentTickPostionV + RoofMargin, PanelVEnd, CurrentTickPostionV + RoofMargin)
+                        gauge.DrawLine(zonePen, PanelVStart, CurrentTickPositionV + RoofMargin, PanelVEnd, CurrentTickPositionV + RoofMargin)
                     Else
-                        gauge.DrawLine(niector, PanelVStart, CurrentTickPostionV + RoofMargin, PanelVEnd, CurrentTickPostionV + RoofMargin)
+                        gauge.DrawLine(tickPen, PanelVStart, CurrentTickPositionV + RoofMargin, PanelVEnd, CurrentTickPositionV + RoofMargin)
                     End If
                 End If
 
                 If mySubticks > 0 And i < TickMarks Then
 
-                    Dim subticpositions, SubticStart, SubticSize, SubDivisions, SubTicOffset As Single
-                    Dim SubTicsingle As Integer
+                    Dim SubticStart, SubticSpacing, SubticEnd, SubticLongEnd, SubTicOffset As Single
+                    Dim SubTicIndex As Integer
                     Dim Drawtic As Boolean
 
-                    subticpositions = PanelVStart
+                    SubticStart = PanelVStart
                     If mySubTickSize = 0 Then
-                        SubticSize = PanelVStart - (PanelVStart - PanelVEnd) * 0.5
-                        SubDivisions = PanelVStart - (PanelVStart - PanelVEnd) * 0.75
+                        SubticEnd = PanelVStart - (PanelVStart - PanelVEnd) * 0.5
+                        SubticLongEnd = PanelVStart - (PanelVStart - PanelVEnd) * 0.75
                     Else
-                        SubticSize = PanelVStart - (PanelVStart - PanelVEnd) * mySubTickSize
+                        SubticEnd = PanelVStart - (PanelVStart - PanelVEnd) * mySubTickSize
                     End If
-                    SubticStart = VPanelMarkSize / mySubticks
+                    SubticSpacing = VPanelMarkSize / mySubticks
 
-                    For SubTicsingle = 1 To mySubticks - 1
-                        SubTicOffset = CurrentTickPostionV + (SubticStart * SubTicsingle)
+                    For SubTicIndex = 1 To mySubticks - 1
+                        SubTicOffset = CurrentTickPositionV + (SubticSpacing * SubTicIndex)
 
-                        Drawtic = (((MarkSize * i) + (SubTicsingle * (MarkSize / mySubticks))) <= (myRedZone - myRangeOffset)) AndAlso (myRedZone <> 0)
+                        Drawtic = (((MarkSize * i) + (SubTicIndex * (MarkSize / mySubticks))) <= (myRedZone - myRangeOffset)) AndAlso (myRedZone <> 0)
                         If myRangeSign > 0 Then
-                            Drawtic = ((myRange - ((MarkSize * i) + (SubTicsingle * (MarkSize / mySubticks)))) >= (myRedZone - myRangeOffset)) AndAlso (myRedZone <> 0)
+                            Drawtic = ((myRange - ((MarkSize * i) + (SubTicIndex * (MarkSize / mySubticks)))) >= (myRedZone - myRangeOffset)) AndAlso (myRedZone <> 0)
                         End If
-                        Dim SubTicPen As New Pen(niector.Color, 1)
+                        Dim SubTicPen As New Pen(tickPen.Color, 1)
                         If Drawtic Then SubTicPen.Color = zonePen.Color
-                        If mySubTickSize = 0 AndAlso SubTicsingle = SubTicks / 2 Then
-                            gauge.DrawLine(SubTicPen, subticpositions, SubTicOffset + RoofMargin, SubDivisions, SubTicOffset + RoofMargin)
+                        If mySubTickSize = 0 AndAlso SubTicIndex = SubTicks / 2 Then
+                            gauge.DrawLine(SubTicPen, SubticStart, SubTicOffset + RoofMargin, SubticLongEnd, SubTicOffset + RoofMargin)
                         Else
-                            gauge.DrawLine(SubTicPen, subticpositions, SubTicOffset + RoofMargin, SubticSize, SubTicOffset + RoofMargin)
+                            gauge.DrawLine(SubTicPen, SubticStart, SubTicOffset + RoofMargin, SubticEnd, SubTicOffset + RoofMargin)
                         End If
                         SubTicPen.Dispose()
                     Next
@@ -1132,15 +1132,15 @@ Public Class StripGauge
                     outText = TickNumericalValue.ToString
                     ' Moves the label up by half the height measured for "0", so it sits centred
                     ' on its tick.
-                    CurrentTickPostionV = CurrentTickPostionV - TextHeight / 2
+                    CurrentTickPositionV = CurrentTickPositionV - TextHeight / 2
                     TickNumericalPosition = VPanelMargin + HPanelUsable * myTickTextTop
-                    textpoint = New PointF(TickNumericalPosition, CurrentTickPostionV + RoofMargin)
-                    itext = New StringFormat()
-                    itext.LineAlignment = StringAlignment.Near
+                    textpoint = New PointF(TickNumericalPosition, CurrentTickPositionV + RoofMargin)
+                    LabelFormat = New StringFormat()
+                    LabelFormat.LineAlignment = StringAlignment.Near
                     If CurrentTicks Then
-                        gauge.DrawString(outText, myTickTextFont, TextBrush, textpoint, itext)
+                        gauge.DrawString(outText, myTickTextFont, ZoneTextBrush, textpoint, LabelFormat)
                     Else
-                        gauge.DrawString(outText, myTickTextFont, ttext, textpoint, itext)
+                        gauge.DrawString(outText, myTickTextFont, TextBrush, textpoint, LabelFormat)
                     End If
                 End If
             Next
@@ -1174,10 +1174,10 @@ Public Class StripGauge
 
         Dim outText As String
         Dim TextSize As SizeF
-        Dim ttext As Brush
+        Dim TextBrush As Brush
         Dim TextLoc As PointF
 
-        ttext = New SolidBrush(Me.ForeColor)
+        TextBrush = New SolidBrush(Me.ForeColor)
 
         ' Until Refresh has built a buffer, OnPaint draws nothing at all, not even the pointer or
         ' the text.
@@ -1259,104 +1259,104 @@ Public Class StripGauge
 
         ElseIf myPointerStyle = PointerStyleType.Band Then
 
-            Dim FillPoint As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
+            Dim BandPath As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
             If myStyle = StripGaugeStyle.Horizontal Then
                 ' The band grows from the start of the scale to the pointer. With a negative range
                 ' it grows from the pointer to the far end, matching the mirrored scale.
                 If myRangeSign > 0 Then
-                    FillPoint.AddRectangle(New Rectangle(HPanelRestMargin, PointerStartPosition, PointerPosition - HPanelRestMargin, PointerEndPosition - PointerStartPosition))
+                    BandPath.AddRectangle(New Rectangle(HPanelRestMargin, PointerStartPosition, PointerPosition - HPanelRestMargin, PointerEndPosition - PointerStartPosition))
                 Else
-                    FillPoint.AddRectangle(New Rectangle(PointerPosition, PointerStartPosition, HPanelRestMargin + myPanelWidth * Width - PointerPosition, PointerEndPosition - PointerStartPosition))
+                    BandPath.AddRectangle(New Rectangle(PointerPosition, PointerStartPosition, HPanelRestMargin + myPanelWidth * Width - PointerPosition, PointerEndPosition - PointerStartPosition))
                 End If
             Else
                 ' For vertical bands, a negative range fills from the top of the panel down to the
                 ' pointer. A positive range fills from the pointer down to the bottom, where the
                 ' scale starts.
                 If myRangeSign < 0 Then
-                    FillPoint.AddRectangle(New Rectangle(PointerStartPosition, VPanelRestMargin, PointerEndPosition - PointerStartPosition, PointerPosition - VPanelRestMargin))
+                    BandPath.AddRectangle(New Rectangle(PointerStartPosition, VPanelRestMargin, PointerEndPosition - PointerStartPosition, PointerPosition - VPanelRestMargin))
                 Else
-                    FillPoint.AddRectangle(New Rectangle(PointerStartPosition, PointerPosition, PointerEndPosition - PointerStartPosition, VPanelRestMargin + myPanelWidth * Height - PointerPosition))
+                    BandPath.AddRectangle(New Rectangle(PointerStartPosition, PointerPosition, PointerEndPosition - PointerStartPosition, VPanelRestMargin + myPanelWidth * Height - PointerPosition))
                 End If
             End If
-            gauge.FillPath(FillBrush, FillPoint)
-            FillPoint.Dispose()
+            gauge.FillPath(FillBrush, BandPath)
+            BandPath.Dispose()
 
         ElseIf myPointerStyle = PointerStyleType.Pattern Then
 
-            Dim FillPoint As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
+            Dim BandPath As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
 
             If myStyle = StripGaugeStyle.Horizontal Then
                 If myRangeSign > 0 Then
-                    FillPoint.AddRectangle(New Rectangle(HPanelRestMargin, PointerStartPosition, PointerPosition - HPanelRestMargin, PointerEndPosition - PointerStartPosition))
+                    BandPath.AddRectangle(New Rectangle(HPanelRestMargin, PointerStartPosition, PointerPosition - HPanelRestMargin, PointerEndPosition - PointerStartPosition))
                 Else
-                    FillPoint.AddRectangle(New Rectangle(PointerPosition, PointerStartPosition, HPanelRestMargin + myPanelWidth * Width - PointerPosition, PointerEndPosition - PointerStartPosition))
+                    BandPath.AddRectangle(New Rectangle(PointerPosition, PointerStartPosition, HPanelRestMargin + myPanelWidth * Width - PointerPosition, PointerEndPosition - PointerStartPosition))
                 End If
             Else
                 If myRangeSign < 0 Then
-                    FillPoint.AddRectangle(New Rectangle(PointerStartPosition, VPanelRestMargin, PointerEndPosition - PointerStartPosition, PointerPosition - VPanelRestMargin))
+                    BandPath.AddRectangle(New Rectangle(PointerStartPosition, VPanelRestMargin, PointerEndPosition - PointerStartPosition, PointerPosition - VPanelRestMargin))
                 Else
-                    FillPoint.AddRectangle(New Rectangle(PointerStartPosition, PointerPosition, PointerEndPosition - PointerStartPosition, VPanelRestMargin + myPanelWidth * Height - PointerPosition))
+                    BandPath.AddRectangle(New Rectangle(PointerStartPosition, PointerPosition, PointerEndPosition - PointerStartPosition, VPanelRestMargin + myPanelWidth * Height - PointerPosition))
                 End If
             End If
-            gauge.FillPath(PatternBrush, FillPoint)
-            FillPoint.Dispose()
+            gauge.FillPath(PatternBrush, BandPath)
+            BandPath.Dispose()
 
         ElseIf myPointerStyle = PointerStyleType.ShadingHorizontal Then
 
-            Dim MainGrp As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
+            Dim BandPath As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
             Dim FirstColor, SecondColor As Color
 
             If myStyle = StripGaugeStyle.Horizontal Then
 
                 If myRangeSign > 0 Then
-                    MainGrp.AddRectangle(New Rectangle(HPanelRestMargin, PointerStartPosition, PointerPosition - HPanelRestMargin, PointerEndPosition - PointerStartPosition))
+                    BandPath.AddRectangle(New Rectangle(HPanelRestMargin, PointerStartPosition, PointerPosition - HPanelRestMargin, PointerEndPosition - PointerStartPosition))
                     ' The second colour sits at the scale-start end of the band and the pointer
                     ' colour at the pointer end.
                     FirstColor = myPointerColor2
                     SecondColor = myPointerColor
                 Else
-                    MainGrp.AddRectangle(New Rectangle(PointerPosition, PointerStartPosition, HPanelRestMargin + myPanelWidth * Width - PointerPosition, PointerEndPosition - PointerStartPosition))
+                    BandPath.AddRectangle(New Rectangle(PointerPosition, PointerStartPosition, HPanelRestMargin + myPanelWidth * Width - PointerPosition, PointerEndPosition - PointerStartPosition))
                     FirstColor = myPointerColor
                     SecondColor = myPointerColor2
                 End If
-                Dim pp As RectangleF
-                pp = MainGrp.GetBounds()
+                Dim BandBounds As RectangleF
+                BandBounds = BandPath.GetBounds()
                 ' A LinearGradientBrush cannot be built over a zero-size rectangle, so the fill is
                 ' skipped when the bounds are all zero.
-                If Not pp.Equals(RectangleF.Empty) Then
-                    Dim bbb As New Drawing2D.LinearGradientBrush(MainGrp.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Horizontal)
+                If Not BandBounds.Equals(RectangleF.Empty) Then
+                    Dim ShadingBrush As New Drawing2D.LinearGradientBrush(BandPath.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Horizontal)
                     ' BrFocus and BrScale come from PointerWidth. The bell is mirrored here
                     ' through 1 - BrFocus, but the vertical-style branch uses BrFocus as it is.
-                    bbb.SetSigmaBellShape(1 - BrFocus, BrScale)
-                    gauge.FillPath(bbb, MainGrp)
-                    bbb.Dispose()
+                    ShadingBrush.SetSigmaBellShape(1 - BrFocus, BrScale)
+                    gauge.FillPath(ShadingBrush, BandPath)
+                    ShadingBrush.Dispose()
                 End If
 
             Else
 
                 If myRangeSign < 0 Then
-                    MainGrp.AddRectangle(New Rectangle(PointerStartPosition, VPanelRestMargin, PointerEndPosition - PointerStartPosition, PointerPosition - VPanelRestMargin))
+                    BandPath.AddRectangle(New Rectangle(PointerStartPosition, VPanelRestMargin, PointerEndPosition - PointerStartPosition, PointerPosition - VPanelRestMargin))
                     FirstColor = myPointerColor
                     SecondColor = myPointerColor2
                 Else
-                    MainGrp.AddRectangle(New Rectangle(PointerStartPosition, PointerPosition, PointerEndPosition - PointerStartPosition, VPanelRestMargin + myPanelWidth * Height - PointerPosition))
+                    BandPath.AddRectangle(New Rectangle(PointerStartPosition, PointerPosition, PointerEndPosition - PointerStartPosition, VPanelRestMargin + myPanelWidth * Height - PointerPosition))
                     FirstColor = myPointerColor2
                     SecondColor = myPointerColor
                 End If
-                Dim pp As RectangleF
-                pp = MainGrp.GetBounds()
-                If Not pp.Equals(RectangleF.Empty) Then
-                    Dim bbb As New Drawing2D.LinearGradientBrush(MainGrp.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Vertical)
-                    bbb.SetSigmaBellShape(BrFocus, BrScale)
-                    gauge.FillPath(bbb, MainGrp)
-                    bbb.Dispose()
+                Dim BandBounds As RectangleF
+                BandBounds = BandPath.GetBounds()
+                If Not BandBounds.Equals(RectangleF.Empty) Then
+                    Dim ShadingBrush As New Drawing2D.LinearGradientBrush(BandPath.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Vertical)
+                    ShadingBrush.SetSigmaBellShape(BrFocus, BrScale)
+                    gauge.FillPath(ShadingBrush, BandPath)
+                    ShadingBrush.Dispose()
                 End If
             End If
-            MainGrp.Dispose()
+            BandPath.Dispose()
 
         ElseIf myPointerStyle = PointerStyleType.ShadingVertical Then
 
-            Dim MainGrp As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
+            Dim BandPath As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
             Dim FirstColor, SecondColor As Color
 
             If myStyle = StripGaugeStyle.Horizontal Then
@@ -1367,17 +1367,17 @@ Public Class StripGauge
                 SecondColor = myPointerColor
 
                 If myRangeSign > 0 Then
-                    MainGrp.AddRectangle(New Rectangle(HPanelRestMargin, PointerStartPosition, PointerPosition - HPanelRestMargin, PointerEndPosition - PointerStartPosition))
+                    BandPath.AddRectangle(New Rectangle(HPanelRestMargin, PointerStartPosition, PointerPosition - HPanelRestMargin, PointerEndPosition - PointerStartPosition))
                 Else
-                    MainGrp.AddRectangle(New Rectangle(PointerPosition, PointerStartPosition, HPanelRestMargin + myPanelWidth * Width - PointerPosition, PointerEndPosition - PointerStartPosition))
+                    BandPath.AddRectangle(New Rectangle(PointerPosition, PointerStartPosition, HPanelRestMargin + myPanelWidth * Width - PointerPosition, PointerEndPosition - PointerStartPosition))
                 End If
-                Dim pp As RectangleF
-                pp = MainGrp.GetBounds()
-                If Not pp.Equals(RectangleF.Empty) Then
-                    Dim bbb As New Drawing2D.LinearGradientBrush(MainGrp.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Vertical)
-                    bbb.SetSigmaBellShape(1 - BrFocus, BrScale)
-                    gauge.FillPath(bbb, MainGrp)
-                    bbb.Dispose()
+                Dim BandBounds As RectangleF
+                BandBounds = BandPath.GetBounds()
+                If Not BandBounds.Equals(RectangleF.Empty) Then
+                    Dim ShadingBrush As New Drawing2D.LinearGradientBrush(BandPath.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Vertical)
+                    ShadingBrush.SetSigmaBellShape(1 - BrFocus, BrScale)
+                    gauge.FillPath(ShadingBrush, BandPath)
+                    ShadingBrush.Dispose()
                 End If
 
             Else
@@ -1386,21 +1386,21 @@ Public Class StripGauge
                 SecondColor = myPointerColor
 
                 If myRangeSign < 0 Then
-                    MainGrp.AddRectangle(New Rectangle(PointerStartPosition, VPanelRestMargin, PointerEndPosition - PointerStartPosition, PointerPosition - VPanelRestMargin))
+                    BandPath.AddRectangle(New Rectangle(PointerStartPosition, VPanelRestMargin, PointerEndPosition - PointerStartPosition, PointerPosition - VPanelRestMargin))
                 Else
-                    MainGrp.AddRectangle(New Rectangle(PointerStartPosition, PointerPosition, PointerEndPosition - PointerStartPosition, VPanelRestMargin + myPanelWidth * Height - PointerPosition))
+                    BandPath.AddRectangle(New Rectangle(PointerStartPosition, PointerPosition, PointerEndPosition - PointerStartPosition, VPanelRestMargin + myPanelWidth * Height - PointerPosition))
                 End If
-                Dim pp As RectangleF
-                pp = MainGrp.GetBounds()
-                If Not pp.Equals(RectangleF.Empty) Then
-                    Dim bbb As New Drawing2D.LinearGradientBrush(MainGrp.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Horizontal)
-                    bbb.SetSigmaBellShape(1 - BrFocus, BrScale)
-                    gauge.FillPath(bbb, MainGrp)
-                    bbb.Dispose()
+                Dim BandBounds As RectangleF
+                BandBounds = BandPath.GetBounds()
+                If Not BandBounds.Equals(RectangleF.Empty) Then
+                    Dim ShadingBrush As New Drawing2D.LinearGradientBrush(BandPath.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Horizontal)
+                    ShadingBrush.SetSigmaBellShape(1 - BrFocus, BrScale)
+                    gauge.FillPath(ShadingBrush, BandPath)
+                    ShadingBrush.Dispose()
                 End If
 
             End If
-            MainGrp.Dispose()
+            BandPath.Dispose()
 
         End If
 
@@ -1418,7 +1418,7 @@ Public Class StripGauge
             ' The text is centred across the control, with its top at Height * TextTop of the
             ' whole control, not of the panel.
             TextLoc = New PointF(Width / 2 - TextSize.Width / 2, Height * myTextTop)
-            gauge.DrawString(outText, Me.Font, ttext, TextLoc)
+            gauge.DrawString(outText, Me.Font, TextBrush, TextLoc)
 
         Else
 
@@ -1435,10 +1435,10 @@ Public Class StripGauge
                 gauge.Transform = m
             End If
 
-            gauge.DrawString(outText, Me.Font, ttext, TextLoc)
+            gauge.DrawString(outText, Me.Font, TextBrush, TextLoc)
 
         End If
-        ttext.Dispose()
+        TextBrush.Dispose()
 
     End Sub
 
