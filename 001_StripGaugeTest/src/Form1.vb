@@ -138,7 +138,7 @@ Public Class Form1
     ''' <summary>
     ''' Only the width changes; the gauge's current height is kept.
     ''' </summary>
-    Private Sub nudPanelWidth_ValueChaned(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudPanelWidth.ValueChanged
+    Private Sub nudPanelWidth_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudPanelWidth.ValueChanged
         StripGauge1.PanelSize = New Size(Convert.ToInt32(nudPanelWidth.Value), StripGauge1.PanelSize.Height)
     End Sub
 
@@ -150,15 +150,15 @@ Public Class Form1
         StripGauge1.PanelTop = Convert.ToInt32(nudPanelTop.Value)
     End Sub
 
-    Private Sub nudPointerEnd_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudPointerEnd.ValueChanged
+    Private Sub nudPointerEnd_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudPointerEnd.ValueChanged
         StripGauge1.PointerEnd = Convert.ToInt32(nudPointerEnd.Value)
     End Sub
 
-    Private Sub nudPointerStart_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudPointerStart.ValueChanged
+    Private Sub nudPointerStart_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudPointerStart.ValueChanged
         StripGauge1.PointerStart = Convert.ToInt32(nudPointerStart.Value)
     End Sub
 
-    Private Sub TrackBarPointerWidth_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudPointerWidth.ValueChanged
+    Private Sub nudPointerWidth_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudPointerWidth.ValueChanged
         StripGauge1.PointerWidth = Convert.ToInt32(nudPointerWidth.Value)
     End Sub
 
@@ -219,7 +219,7 @@ Public Class Form1
         StripGauge1.TickEnd = Convert.ToInt32(nudTickEnd.Value)
     End Sub
 
-    Private Sub nudTickWidth_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudTickWidth.ValueChanged
+    Private Sub nudTickWidth_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudTickWidth.ValueChanged
         StripGauge1.TickWidth = Convert.ToInt32(nudTickWidth.Value)
     End Sub
 
@@ -231,7 +231,7 @@ Public Class Form1
         StripGauge1.TickTextTop = Convert.ToInt32(nudTickTextTop.Value)
     End Sub
 
-    Private Sub nudTextTop_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTextTop.ValueChanged
+    Private Sub nudTextTop_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTextTop.ValueChanged
         StripGauge1.TextTop = Convert.ToInt32(nudTextTop.Value)
     End Sub
 
@@ -243,7 +243,7 @@ Public Class Form1
         TxtValue.Text = trackBarValue.Value.ToString
     End Sub
 
-    Private Sub cmdForecolor_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdForecolor.Click
+    Private Sub cmdForecolor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdForecolor.Click
         Dim cdg As New ColorDialog
         cdg.Color = StripGauge1.ForeColor
         ' Cancel leaves both the gauge and the swatch unchanged.
@@ -254,7 +254,7 @@ Public Class Form1
         cmdForecolor.FlatAppearance.BorderColor = cdg.Color
     End Sub
 
-    Private Sub cmdBackSecondaryColor_Click(ByVal seder As Object, ByVal e As System.EventArgs) Handles cmdBackSecondaryColor.Click
+    Private Sub cmdBackSecondaryColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBackSecondaryColor.Click
         Dim cdg As New ColorDialog
         cdg.Color = StripGauge1.BackSecondaryColor
         If cdg.ShowDialog = Windows.Forms.DialogResult.Cancel Then
@@ -274,9 +274,8 @@ Public Class Form1
         cmdRedzone.FlatAppearance.BorderColor = cdg.Color
     End Sub
 
-    Private Sub cmdPointer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPointerColor.Click
+    Private Sub cmdPointerColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPointerColor.Click
         Dim cdg As New ColorDialog
-        Dim c As Color
         cdg.Color = StripGauge1.PointerColor
         If cdg.ShowDialog = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
@@ -284,8 +283,7 @@ Public Class Form1
         ' When the transparency box is checked, the chosen colour gets alpha 128 (about half
         ' opaque).
         If chkTransparent.Checked Then
-            c = Color.FromArgb(128, cdg.Color.R, cdg.Color.G, cdg.Color.B)
-            StripGauge1.PointerColor = c
+            StripGauge1.PointerColor = Color.FromArgb(128, cdg.Color.R, cdg.Color.G, cdg.Color.B)
         Else
             StripGauge1.PointerColor = cdg.Color
         End If
@@ -294,7 +292,7 @@ Public Class Form1
         cmdPointerColor.FlatAppearance.BorderColor = cdg.Color
     End Sub
 
-    Private Sub cmdTicks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTickColor.Click
+    Private Sub cmdTickColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTickColor.Click
         Dim cdg As New ColorDialog
         cdg.Color = StripGauge1.TickColor
         If cdg.ShowDialog = Windows.Forms.DialogResult.Cancel Then
@@ -403,11 +401,9 @@ Public Class Form1
         ' alpha the colour had is lost.
         Dim c As Color = StripGauge1.PointerColor
         If chkTransparent.Checked Then
-            c = Color.FromArgb(128, c.R, c.G, c.B)
-            StripGauge1.PointerColor = c
+            StripGauge1.PointerColor = Color.FromArgb(128, c.R, c.G, c.B)
         Else
-            c = Color.FromArgb(255, c.R, c.G, c.B)
-            StripGauge1.PointerColor = c
+            StripGauge1.PointerColor = Color.FromArgb(255, c.R, c.G, c.B)
         End If
     End Sub
 
