@@ -1324,7 +1324,7 @@ Public Class StripGauge
                 ' A LinearGradientBrush cannot be built over a zero-size rectangle, so the fill is
                 ' skipped when the bounds are all zero.
                 If Not BandBounds.Equals(RectangleF.Empty) Then
-                    Dim ShadingBrush As New Drawing2D.LinearGradientBrush(BandPath.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Horizontal)
+                    Dim ShadingBrush As New Drawing2D.LinearGradientBrush(BandBounds, FirstColor, SecondColor, Drawing2D.LinearGradientMode.Horizontal)
                     ' BrFocus and BrScale come from PointerWidth. The bell is mirrored here
                     ' through 1 - BrFocus, but the vertical-style branch uses BrFocus as it is.
                     ShadingBrush.SetSigmaBellShape(1 - BrFocus, BrScale)
@@ -1346,7 +1346,7 @@ Public Class StripGauge
                 Dim BandBounds As RectangleF
                 BandBounds = BandPath.GetBounds()
                 If Not BandBounds.Equals(RectangleF.Empty) Then
-                    Dim ShadingBrush As New Drawing2D.LinearGradientBrush(BandPath.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Vertical)
+                    Dim ShadingBrush As New Drawing2D.LinearGradientBrush(BandBounds, FirstColor, SecondColor, Drawing2D.LinearGradientMode.Vertical)
                     ShadingBrush.SetSigmaBellShape(BrFocus, BrScale)
                     gauge.FillPath(ShadingBrush, BandPath)
                     ShadingBrush.Dispose()
@@ -1374,7 +1374,7 @@ Public Class StripGauge
                 Dim BandBounds As RectangleF
                 BandBounds = BandPath.GetBounds()
                 If Not BandBounds.Equals(RectangleF.Empty) Then
-                    Dim ShadingBrush As New Drawing2D.LinearGradientBrush(BandPath.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Vertical)
+                    Dim ShadingBrush As New Drawing2D.LinearGradientBrush(BandBounds, FirstColor, SecondColor, Drawing2D.LinearGradientMode.Vertical)
                     ShadingBrush.SetSigmaBellShape(1 - BrFocus, BrScale)
                     gauge.FillPath(ShadingBrush, BandPath)
                     ShadingBrush.Dispose()
@@ -1393,7 +1393,7 @@ Public Class StripGauge
                 Dim BandBounds As RectangleF
                 BandBounds = BandPath.GetBounds()
                 If Not BandBounds.Equals(RectangleF.Empty) Then
-                    Dim ShadingBrush As New Drawing2D.LinearGradientBrush(BandPath.GetBounds(), FirstColor, SecondColor, Drawing2D.LinearGradientMode.Horizontal)
+                    Dim ShadingBrush As New Drawing2D.LinearGradientBrush(BandBounds, FirstColor, SecondColor, Drawing2D.LinearGradientMode.Horizontal)
                     ShadingBrush.SetSigmaBellShape(1 - BrFocus, BrScale)
                     gauge.FillPath(ShadingBrush, BandPath)
                     ShadingBrush.Dispose()
